@@ -1,4 +1,4 @@
-Imports NHenry.NHLog.NHLog
+Imports LanvoZo.NHLog.NHLog
 Public MustInherit Class ClsBaseThread
 
 #Region "Partie Shared gérant les threads"

@@ -97,8 +97,8 @@ Friend NotInheritable Class ClsPlugIns
                 Dim lAssembly As Reflection.Assembly = System.Reflection.Assembly.LoadFrom(lFile)
                 lLstAssembly.Add(lAssembly)
             Catch ex As Exception
-                NHenry.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception lors du chargement de l'assembly """ & lFile & """ : " & ex.ToString,
-                                     NHenry.NHLog.NHLog.EPrio.Debug)
+                LanvoZo.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception lors du chargement de l'assembly """ & lFile & """ : " & ex.ToString,
+                                     LanvoZo.NHLog.NHLog.EPrio.Debug)
             End Try
         Next
 
@@ -124,19 +124,19 @@ Friend NotInheritable Class ClsPlugIns
                                         ' instead of added.
                                         mPlugins.Add(CType(lAssembly.CreateInstance(lType.ToString), IPlugIn))
                                     Catch ex As Exception
-                                        NHenry.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception lors de la création de l'instance du type """ & lType.ToString & """ : " & ex.ToString,
-                                                         NHenry.NHLog.NHLog.EPrio.Moyen)
+                                        LanvoZo.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception lors de la création de l'instance du type """ & lType.ToString & """ : " & ex.ToString,
+                                                         LanvoZo.NHLog.NHLog.EPrio.Moyen)
                                     End Try
                                 End If
                             End If
                         Catch ex As Exception
-                            NHenry.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception non gérée : " & ex.ToString,
-                                         NHenry.NHLog.NHLog.EPrio.Moyen)
+                            LanvoZo.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception non gérée : " & ex.ToString,
+                                         LanvoZo.NHLog.NHLog.EPrio.Moyen)
                         End Try
                     Next lType
                 Catch ex As Exception
-                    NHenry.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception non gérée : " & ex.ToString,
-                                 NHenry.NHLog.NHLog.EPrio.Moyen)
+                    LanvoZo.NHLog.NHLog.AddLog("ClsPlugIns.Init", "Exception non gérée : " & ex.ToString,
+                                 LanvoZo.NHLog.NHLog.EPrio.Moyen)
                 End Try
             Next
 

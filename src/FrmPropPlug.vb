@@ -351,7 +351,7 @@ Friend Class FrmPropPlug
             Catch ex As Exception
                 LanvoZo.NHLog.NHLog.AddLog("FrmPropPlug.SubThread", _
                                     "Exception générée lors du traitement """ & mLstOp(VI).Name & """ : " & ex.ToString, _
-                                    LanvoZo.NHLog.NHLog.EPrio.Err)
+                                    LanvoZo.NHLog.NHLog.EPrio.Erreur)
             End Try
         Next
 

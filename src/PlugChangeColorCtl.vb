@@ -26,7 +26,7 @@ Friend NotInheritable Class PlugChangeColorCtl
 #Region "Interface"
     Public Overloads Overrides ReadOnly Property AllowedActions() As CtlOption.EAllowedActions
         Get
-            Return CtlOption.EAllowedActions.Preview Or CtlOption.EAllowedActions.OnFly
+            Return CtlOption.EAllowedActions.CanPreview Or CtlOption.EAllowedActions.OnFly
         End Get
     End Property
 
@@ -85,7 +85,7 @@ Friend NotInheritable Class PlugChangeColorCtl
         Try
             Me.RaiseEventRefreshPreview(Me, New EmbddedPlugIns.PlugChangeColor().DoWork(pImg, Options))
         Catch ex As Exception
-            LanvoZo.NHLog.NHLog.AddLog("PlugChangeColorCtl.CalcImg", ex.ToString, LanvoZo.NHLog.NHLog.EPrio.Error)
+            LanvoZo.NHLog.NHLog.AddLog("PlugChangeColorCtl.CalcImg", ex.ToString, LanvoZo.NHLog.NHLog.EPrio.Erreur)
         End Try
     End Sub
 

@@ -46,7 +46,7 @@ Namespace EmbddedPlugIns
                         ' last report has both values equal.
                         RaiseEvent Progress(pImage, lMax_Y, lY)
                     Catch ex As Exception
-                        LanvoZo.NHLog.NHLog.AddLog("PlugChangeColor.DoWork", "Exception lors de l'event Progress : " & ex.ToString(), LanvoZo.NHLog.NHLog.EPrio.Error)
+                        LanvoZo.NHLog.NHLog.AddLog("PlugChangeColor.DoWork", "Exception lors de l'event Progress : " & ex.ToString(), LanvoZo.NHLog.NHLog.EPrio.Erreur)
                     End Try
                 Next lY
             End If

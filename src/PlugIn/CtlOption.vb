@@ -27,6 +27,10 @@ Namespace PlugIn
             ''' A la demande d'apercu mettre a jour un apercu
             ''' </summary>
             CanPreview = 4
+            ''' <summary>
+            ''' Mettre a jour l'apercu a chaque modification des options
+            ''' </summary>
+            OnFly = 8
         End Enum
 
         ''' <summary>
@@ -123,7 +127,7 @@ Namespace PlugIn
                 Try
                     RaiseEvent RefreshPreview(pSender, pImage)
                 Catch ex As Exception
-                    LanvoZo.NHLog.NHLog.AddLog("CtlOption.RaiseEventRefreshPreview", "Exception : " & ex.ToString(), LanvoZo.NHLog.NHLog.EPrio.Error)
+                    LanvoZo.NHLog.NHLog.AddLog("CtlOption.RaiseEventRefreshPreview", "Exception : " & ex.ToString(), LanvoZo.NHLog.NHLog.EPrio.Erreur)
                 End Try
             End If
         End Sub
