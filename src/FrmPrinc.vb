@@ -272,10 +272,10 @@ Friend Class FrmPrinc
 
                 If mAutoClose Then
                     AddLog("Load app", "Le fichier a été correctement chargé.", NHLog.NHLog.EPrio.Information)
-                    ' If the loaded file leaves no operation or no file, CmdStart_Click returns
-                    ' before enabling TWork. TWork_Tick then never runs and the form stays open
-                    ' despite mAutoClose.
                     CmdStart_Click(Nothing, Nothing)
+                    ' If the loaded file leaves no operation or no file, CmdStart_Click returns
+                    ' before enabling TWork; TWork_Tick then finds no worker and closes the form.
+                    TWork.Enabled = True
                 Else
                     AddLog("Load app", "Le fichier n'a pas été correctement chargé.", NHLog.NHLog.EPrio.Avertissement)
                 End If

@@ -9,7 +9,8 @@ Public Class TestDemarrage
             tFrm.Show()
             Application.DoEvents()
             Assert.Equal("Traitement d'image en lot", tFrm.Text)
-            Assert.Contains("Ouverture du journal", IO.File.ReadAllText(tJournal))
+            ' Une ligne datée dans le journal à côté du programme
+            Assert.StartsWith(Date.Now.ToString("yyyy-MM-dd"), IO.File.ReadAllLines(tJournal)(0))
             tFrm.Close()
         End Using
     End Sub
