@@ -41,8 +41,7 @@ Friend NotInheritable Class PlugChangeTypeImageCtl
     End Class
 
     ''' <summary>
-    ''' Filled only in Load. Options set before Load find no match, and selecting index 0 in the
-    ''' empty list throws, so the catch leaves nothing selected.
+    ''' Filled in Load, or by the Options setter when it comes first, as FrmPropPlug.Init does.
     ''' </summary>
     Private mLstPixFormat As New List(Of ClsTypePixel)
 
@@ -85,6 +84,7 @@ Friend NotInheritable Class PlugChangeTypeImageCtl
         End Get
         Set(ByVal value As Byte())
             Try
+                If mLstPixFormat.Count = 0 Then PlugChangeTypeCtl_Load(Me, EventArgs.Empty)
                 If value.Length <> 0 Then
                     ' Text that is not a number throws here and ends in the catch, which falls
                     ' back to the first entry.
@@ -112,9 +112,10 @@ Friend NotInheritable Class PlugChangeTypeImageCtl
 
     ''' <summary>
     ''' The list must be filled before the selection is set; index 0, the 24-bit format, is the
-    ''' default.
+    ''' default. Skips when the Options setter already filled the list, so its selection is kept.
     ''' </summary>
     Private Sub PlugChangeTypeCtl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If mLstPixFormat.Count > 0 Then Exit Sub
         mLstPixFormat.Add(New ClsTypePixel("24 bits par pixel (R 8,G 8,B 8)", Drawing.Imaging.PixelFormat.Format24bppRgb))
         mLstPixFormat.Add(New ClsTypePixel("32 bits par pixel (R 8,G 8,B 8,A 8)", Drawing.Imaging.PixelFormat.Format32bppArgb))
         For Each tPxlClass As ClsTypePixel In mLstPixFormat

@@ -31,7 +31,7 @@ Friend NotInheritable Class PlugResizeImage
             Dim FirstPoint As Point = New Point(pImage.Image.Size), _
                 SecondPoint As Point = New Point(0, 0)
 
-            Dim MyCol As Color = Color.FromArgb(pOption(1), pOption(2), pOption(3), pOption(4))
+            Dim MyCol As Color = Color.FromArgb(pOption(4), pOption(1), pOption(2), pOption(3))
             Dim Img2 As Bitmap = pImage.Image
 
             Dim i As Integer, y As Integer
@@ -106,7 +106,7 @@ Friend NotInheritable Class PlugResizeImage
         If Not (pOption.Length = 5 AndAlso pOption(0) = 1) Then
             Return Me.ToString & " (Données non valides)"
         Else
-            Return "Redimensionnement le l'image avec la couleur neutre " & Color.FromArgb(pOption(1), pOption(2), pOption(3), pOption(4)).ToString
+            Return "Redimensionnement le l'image avec la couleur neutre " & Color.FromArgb(pOption(4), pOption(1), pOption(2), pOption(3)).ToString
         End If
     End Function
 
