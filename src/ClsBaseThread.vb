@@ -54,7 +54,9 @@ Public MustInherit Class ClsBaseThread
             ' Stops run on a copy because worker threads remove themselves from msLstThread while
             ' this loop runs.
             Dim lLst As New List(Of ClsBaseThread)
-            lLst.AddRange(msLstThread)
+            SyncLock msLstThread
+                lLst.AddRange(msLstThread)
+            End SyncLock
             For Each obj As ClsBaseThread In lLst
                 obj.StopThread(False, False)
             Next
@@ -118,27 +120,32 @@ Public MustInherit Class ClsBaseThread
     Private Sub SubThread()
         Dim lThReboot As Boolean = False
         Add(Me)
-        Do
-            lThReboot = False
-            Try
-                ' This 500 ms pause also comes before every restart after an error.
-                Threading.Thread.Sleep(500)
-                If mCanRun And msCanRun Then
-                    ProSubThread()
-                End If
-            Catch ex As Exception
+        ' Le Finally retire aussi un thread arrêté par Abort, dont l'exception est relancée après
+        ' le Catch
+        Try
+            Do
+                lThReboot = False
                 Try
-                    ' And evaluates every operand, so the error handler is always called, even
-                    ' after a stop was requested.
-                    If ProErrThread(ex) = True And msCanRun And mCanRun Then lThReboot = True
-                Catch ex2 As Exception
-                    ' If the error handler throws, the first exception is logged and the thread
-                    ' ends without a restart.
-                    AddLog("ClsBaseThread.SubThread", "Erreur non gérée par le thread : " & ex.ToString, EPrio.Moyen)
+                    ' This 500 ms pause also comes before every restart after an error.
+                    Threading.Thread.Sleep(500)
+                    If mCanRun And msCanRun Then
+                        ProSubThread()
+                    End If
+                Catch ex As Exception
+                    Try
+                        ' And evaluates every operand, so the error handler is always called, even
+                        ' after a stop was requested.
+                        If ProErrThread(ex) = True And msCanRun And mCanRun Then lThReboot = True
+                    Catch ex2 As Exception
+                        ' If the error handler throws, the first exception is logged and the thread
+                        ' ends without a restart.
+                        AddLog("ClsBaseThread.SubThread", "Erreur non gérée par le thread : " & ex.ToString, EPrio.Moyen)
+                    End Try
                 End Try
-            End Try
-        Loop While lThReboot
-        Remove(Me)
+            Loop While lThReboot
+        Finally
+            Remove(Me)
+        End Try
     End Sub
 
     ''' <summary>

@@ -130,7 +130,9 @@ Friend NotInheritable Class ClsWork
                 ' The worker keeps a reference to this parent to read the plugin chain and to
                 ' remove itself from mThList.
                 Dim thAct As New ClsWorkThread(act, Me)
-                Me.mThList.Add(thAct)
+                SyncLock Me.mThList
+                    Me.mThList.Add(thAct)
+                End SyncLock
 
                 ' A file counts as done as soon as it is dispatched, not when its processing ends.
                 ' ActNumFile therefore runs ahead of the actual work.
@@ -153,7 +155,12 @@ Friend NotInheritable Class ClsWork
         While Me.mThList.Count > 0
             'Il un restes des opérations.on s'assure que chacun d'entre eux s'arrête
             If Me.mCanRun = False Then
-                Me.mThList(0).StopThread(True, False)
+                ' Le premier est pris sous le verrou : il peut se retirer entre le test et l'index
+                Dim lTh As ClsWorkThread = Nothing
+                SyncLock Me.mThList
+                    If Me.mThList.Count > 0 Then lTh = Me.mThList(0)
+                End SyncLock
+                If lTh IsNot Nothing Then lTh.StopThread(True, False)
             End If
             Thread.Sleep(10)
         End While
@@ -443,6 +450,9 @@ Friend NotInheritable Class ClsWork
                     ' changed FileType.
                     imgOp.Image.Save(imgOp.FileName, imgOp.FileType)
                 End If
+
+                'Libération de l'image finale, enregistrée ou non
+                imgOp.Image.Dispose()
             End If
 
             'la sous routine à fini. On arrete le thread chargé de gérer les events de progression
@@ -543,6 +553,8 @@ Friend NotInheritable Class ClsWork
         ''' </summary>
         ''' <remarks></remarks>
         Private Sub ClsWorkThread_ThreadStoped(ByVal pSender As ClsBaseThread) Handles Me.ThreadStoped
+            ' ThreadStoped est partagé par tous les threads : seul l'arrêt de celui-ci le retire
+            If pSender IsNot Me Then Exit Sub
             'Thread terminé On enléve toute les références
             SyncLock mParent.mThList
                 ' This uses the same lock the parent takes while pruning finished workers.
@@ -563,7 +575,9 @@ Friend NotInheritable Class ClsWork
             ' the zero-based position that the panel shows plus one.
             If pSender Is Me.mActImage Then
                 'Il s'agit bien du fichier en cours de traitement on enqueue le plug à l'origine de cette progression
-                Me.mEvtQueue.Enqueue(New ProgressEventArgs(Me.mActPlug, pMax, pValue, pSender, Me.mParent.mOpLst.IndexOf(Me.mActPlug)))
+                SyncLock Me.mEvtQueue
+                    Me.mEvtQueue.Enqueue(New ProgressEventArgs(Me.mActPlug, pMax, pValue, pSender, Me.mParent.mOpLst.IndexOf(Me.mActPlug)))
+                End SyncLock
             End If
         End Sub
     End Class

@@ -101,10 +101,10 @@ Friend NotInheritable Class CtlProgress
         ' Clearing mWork makes IsFree true, so the panel can take another worker.
         Me.mWork = Nothing
         Me.LblOpName.Text = "Aucun fichier en cours"
-        Me.PBDetail.Value = 1
         Me.PBDetail.Maximum = 1
-        Me.PBOp.Value = 1
+        Me.PBDetail.Value = 1
         Me.PBOp.Maximum = 1
+        Me.PBOp.Value = 1
         Me.GP.Text = "Aucun fichier en cours"
 
     End Sub

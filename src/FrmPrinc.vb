@@ -56,7 +56,8 @@ Friend Class FrmPrinc
         TmpPlug = TmpItem.Tag
 
         FrmPlug = New FrmPropPlug
-        FrmPlug.Init(TmpPlug, GetOpList(LVPlugIn.Items.IndexOf(LVPlugIn.SelectedItems.Item(0)) - 1), GetFileList)
+        ' La première opération n'a rien avant elle : GetOpList(-1) donnerait toute la liste
+        FrmPlug.Init(TmpPlug, If(TmpItem.Index = 0, New List(Of ClsPlugIn), GetOpList(TmpItem.Index - 1)), GetFileList)
         ' The dialog result is not checked, and the row text is refreshed from TmpPlug either way.
         FrmPlug.ShowDialog(Me)
 
@@ -547,10 +548,14 @@ Friend Class FrmPrinc
     'Ouverture d'un fichiers d'opérations
     Private Function OpenFile(ByVal pFileName As String) As Boolean
 
+        'Listes actuelles, remises en place si le chargement échoue après les avoir vidées
+        Dim TmpList As List(Of ClsPlugIn) = GetOpList(-1)
+        Dim TmpFiles(LstFile.Items.Count - 1) As Object
+        LstFile.Items.CopyTo(TmpFiles, 0)
+
         'Cloture si il y a eut un problème
         Try
             'Création des objets nécessaires
-            Dim TmpList As List(Of ClsPlugIn) = GetOpList(-1)
             Dim XmlDoc As New Xml.XmlDocument
             Dim XmlNodeDoc As Xml.XmlNode, XmlNodeOp As Xml.XmlNode
 
@@ -631,7 +636,7 @@ Friend Class FrmPrinc
             If XmlNodeOp.Name <> "fichiers" Then
                 AddLog("FrmPrinc.OpenFile", "Le fichier """ & pFileName & """ n'a pas la bonne balise fichiers.", NHLog.NHLog.EPrio.Avertissement)
                 MdlFriend.MsgBox("Le fichier """ & pFileName & """ n'a pas la bonne balise fichiers.", "Ouverture de fichier", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Return False
+                Exit Try
             End If
 
             'Vu que pour la liste de fichiers, il n'y a que les fichiers, pas la peine de faire toutes les vérifications
@@ -661,8 +666,8 @@ Friend Class FrmPrinc
             Return True
 
         Catch ex As IO.IOException
-            ' After either Catch the function falls through with no Return, which gives False, so
-            ' the caller treats the file as not loaded.
+            ' After either Catch the lists are put back and the function falls through with no
+            ' Return, which gives False, so the caller treats the file as not loaded.
             AddLog("FrmPrinc.OpenFile", "Exception lors de l'accès au fichier """ & pFileName & """ : " & ex.ToString, NHLog.NHLog.EPrio.Avertissement)
             MdlFriend.MsgBox("Erreur lors de l'accès au fichier : " & ex.Message, "Traitement d'image", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Catch ex As Exception
@@ -670,6 +675,17 @@ Friend Class FrmPrinc
             MdlFriend.MsgBox("le fichier n'a pas pu être enregistré en raison de l'erreur : " & ex.Message, "Traitement d'image", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
+        'Echec : remise en place des listes
+        LVPlugIn.Items.Clear()
+        For Each TmpPlugin As ClsPlugIn In TmpList
+            With LVPlugIn.Items.Add(TmpPlugin.Name)
+                .Tag = TmpPlugin
+                .SubItems.Add(TmpPlugin.PlugIn.ToString(TmpPlugin.Options))
+            End With
+        Next
+        LstFile.Items.Clear()
+        LstFile.Items.AddRange(TmpFiles)
+        Control()
     End Function
 
 #End Region

@@ -149,6 +149,11 @@ Friend Class FrmPropPlug
                 'Si pblm : ignoré
             End Try
         End While
+
+        'Libération des images en cache
+        For Each VImg As ClsImage In mLstImage.Values
+            VImg.Image.Dispose()
+        Next
     End Sub
 
     'MAJ du statut du bouton OK en fonction de la possibilité de validation des options
@@ -221,10 +226,13 @@ Friend Class FrmPropPlug
         If VImage Is Nothing Then
             ' The entry marks the file as being computed, so a second click shows the waiting
             ' state instead of starting another thread.
-            mLstTh(VFileName) = New ClsDelegateThread(Of String)("Analyse du fichier """ & VFileName & """", _
-                                                                AddressOf SubThread, _
-                                                                AddressOf ErrThread, _
-                                                                VFileName)
+            ' Sous le verrou, le thread ne peut ni remplacer ni retirer l'entrée avant qu'elle existe
+            SyncLock mLstTh
+                mLstTh(VFileName) = New ClsDelegateThread(Of String)("Analyse du fichier """ & VFileName & """", _
+                                                                    AddressOf SubThread, _
+                                                                    AddressOf ErrThread, _
+                                                                    VFileName)
+            End SyncLock
 
             Pict1.Image = Nothing
             Pict2.Image = Nothing

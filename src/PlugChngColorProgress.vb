@@ -84,6 +84,7 @@ Friend NotInheritable Class PlugChngColorProgress
             Return tNewImg
         Catch ex As Exception
             ' On any failure the partial result is dropped and the original image is returned.
+            tDstImg.Dispose()
             Return pImage
         End Try
     End Function

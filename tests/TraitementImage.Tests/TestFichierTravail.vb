@@ -34,16 +34,21 @@ Public Class TestFichierTravail
     <Fact>
     Public Sub ChargementRefuseTypeVersionEtBalise()
         Dim tDossier As String = NouveauDossier()
-        Dim tBon As String = Travail(tDossier, "NHTraitementImgLot", "1.00", "operations", "<item nom=""Change filename"" nomoperation=""Sans"">Ag==</item>", "")
+        Dim tBon As String = Travail(tDossier, "NHTraitementImgLot", "1.00", "operations", "<item nom=""Change filename"" nomoperation=""Sans"">Ag==</item>", "<item nom=""" & tDossier & """ />")
+        Dim tAutre As String = "<item nom=""Change filename"" nomoperation=""Autre"">Ag==</item>"
         Using tFrm As New FrmPrinc
             tFrm.Show()
             Dialoguer(AddressOf tFrm.CmdLoad.PerformClick, Saisir(tBon))
             For Each tMauvais As String In {Travail(tDossier, "Autre", "1.00", "operations", "", ""),
                                              Travail(tDossier, "NHTraitementImgLot", "1.01", "operations", "", ""),
-                                             Travail(tDossier, "NHTraitementImgLot", "1.00", "fichiers", "", "")}
-                ' Le refus s'annonce par un message, et la liste déjà chargée reste
+                                             Travail(tDossier, "NHTraitementImgLot", "1.00", "fichiers", "", ""),
+                                             Travail(tDossier, "NHTraitementImgLot", "1.00", "operations", tAutre & "</operations><autre/><operations>", ""),
+                                             Travail(tDossier, "NHTraitementImgLot", "1.00", "operations", tAutre, "<!-- commentaire -->")}
+                ' Le refus s'annonce par un message, et les listes déjà chargées restent, même
+                ' quand les opérations du fichier refusé ont déjà été lues
                 Dialoguer(AddressOf tFrm.CmdLoad.PerformClick, Saisir(tMauvais), Sub(f) f.DialogResult = DialogResult.OK)
-                Assert.Equal("Sans", tFrm.LVPlugIn.Items(0).Text)
+                Assert.Equal({"Sans"}, From tItem As ListViewItem In tFrm.LVPlugIn.Items Select tItem.Text)
+                Assert.Equal({tDossier}, tFrm.LstFile.Items.Cast(Of String))
             Next
         End Using
     End Sub

@@ -23,9 +23,12 @@ Public Class TestTraitement
             Dialogue(Of FolderBrowserDialog)(tFrm, "DiagDir").SelectedPath = tDossier
             Dialoguer(AddressOf tFrm.CmdAddDir.PerformClick, AddressOf Accepter)
 
+            Dim tThreads As Integer = ClsBaseThread.GetObjects(Nothing).Count
             tFrm.CmdStart.PerformClick()
             Assert.True(tFrm.CmdStop.Enabled)
             Assert.True(Attendre(Function() Not tFrm.CmdStop.Enabled))
+            ' Chaque thread quitte le registre, même celui des événements, arrêté par Abort
+            Assert.True(Attendre(Function() ClsBaseThread.GetObjects(Nothing).Count = tThreads))
         End Using
 
         Dim tSortie As String = IO.Path.Combine(tDossier, "sortie")
