@@ -150,7 +150,7 @@ Public MustInherit Class ClsBaseThread
 
     ''' <summary>
     ''' Only clears the flag. The body must poll CanRun to actually stop, unless pHurry leads to an
-    ''' abort.
+    ''' abort after 5 s of waiting.
     ''' </summary>
     Friend Sub StopThread(Optional pWait As Boolean = False, Optional pHurry As Boolean = False)
         mHurry = pHurry
@@ -158,7 +158,7 @@ Public MustInherit Class ClsBaseThread
         If pWait Then
             Dim lTimeout As Integer = Environment.TickCount
             Do While mThread IsNot Nothing AndAlso mThread.IsAlive
-                If pHurry AndAlso lTimeout > Environment.TickCount - 5000 Then
+                If pHurry AndAlso lTimeout < Environment.TickCount - 5000 Then
                     lTimeout = Environment.TickCount
                     mThread.Abort()
                 Else

@@ -486,9 +486,9 @@ Friend NotInheritable Class ClsWork
         ''' </summary>
         ''' <remarks></remarks>
         Private Sub SubThread(ByVal pThread As ClsDelegateThread)
-            ' This loop follows the worker's mCanRun, not the event thread's own flag. It
-            ' therefore ends when the worker is stopped.
-            While Me.mCanRun And ClsBaseThread.msCanRun
+            ' This loop follows the worker's mCanRun and the event thread's own flag. It
+            ' therefore ends when the worker or the event thread is stopped.
+            While Me.mCanRun And ClsBaseThread.msCanRun And pThread.CanRun
 
                 If mEvtQueue.Count > 0 Then
                     'Un event est arrivé
