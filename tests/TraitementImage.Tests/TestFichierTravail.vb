@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 6 et 7 : enregistrer la chaîne et les fichiers, les recharger, et les règles du chargement
+''' Enregistrer la chaîne et les fichiers, les recharger, et les règles du chargement
 ''' </summary>
 Public Class TestFichierTravail
 

@@ -1,7 +1,7 @@
 Imports System.Drawing.Imaging
 
 ''' <summary>
-''' Job 10 : TraitementImage.exe travail.xml charge, exécute et se ferme ; job 18 : un plug-in pris
+''' TraitementImage.exe travail.xml charge, exécute et se ferme ; un plug-in pris
 ''' dans une DLL à côté du programme
 ''' </summary>
 Public Class TestLigneDeCommande

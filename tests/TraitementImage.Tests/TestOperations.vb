@@ -1,7 +1,7 @@
 Imports TraitementImage.PlugIn
 
 ''' <summary>
-''' Jobs 2 à 5 : choix d'un plug-in, réglage d'une opération, liste des opérations, liste des fichiers
+''' Choix d'un plug-in, réglage d'une opération, liste des opérations, liste des fichiers
 ''' </summary>
 Public Class TestOperations
 

@@ -2,7 +2,7 @@ Imports System.Drawing.Imaging
 Imports TraitementImage.PlugIn
 
 ''' <summary>
-''' Jobs 11 à 17 : chaque plug-in intégré, pris dans le registre, avec les options de son contrôle
+''' Chaque plug-in intégré, pris dans le registre, avec les options de son contrôle
 ''' </summary>
 Public Class TestPlugIns
 

@@ -1,7 +1,7 @@
 Imports System.Drawing.Imaging
 
 ''' <summary>
-''' Jobs 8 et 9 : lancer la chaîne sur les fichiers, puis l'arrêter en cours
+''' Lancer la chaîne sur les fichiers, puis l'arrêter en cours
 ''' </summary>
 Public Class TestTraitement
 
