@@ -80,7 +80,7 @@ Friend Class FrmAddPlugIn
     Public Overloads Function ShowDialog(ByVal pOwner As Form) As IPlugIn
         ' Only an OK result returns the chosen plug-in; Cancel, Escape or closing the window
         ' returns Nothing.
-        If MyBase.ShowDialog(DirectCast(pOwner, System.Windows.Forms.IWin32Window)) = Windows.Forms.DialogResult.OK Then
+        If MyBase.ShowDialog(pOwner) = Windows.Forms.DialogResult.OK Then
             Return mPlug
         Else
             Return Nothing

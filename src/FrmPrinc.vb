@@ -175,7 +175,7 @@ Friend Class FrmPrinc
                     NewEl.Attributes.Append(Doc.CreateAttribute("nomoperation")).Value = .Name
                     ' Options must be a byte array. Example: options {1, 2, 3} are written as
                     ' "AQID".
-                    NewEl.InnerText = Convert.ToBase64String(CType(.Options, Byte()))
+                    NewEl.InnerText = Convert.ToBase64String(.Options)
                 End With
 
             Next
