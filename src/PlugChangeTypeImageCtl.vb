@@ -84,7 +84,7 @@ Friend NotInheritable Class PlugChangeTypeImageCtl
         End Get
         Set(ByVal value As Byte())
             Try
-                If mLstPixFormat.Count = 0 Then PlugChangeTypeCtl_Load(Me, EventArgs.Empty)
+                If mLstPixFormat.Count = 0 Then PlugChangeTypeImageCtl_Load(Me, EventArgs.Empty)
                 If value.Length <> 0 Then
                     ' Text that is not a number throws here and ends in the catch, which falls
                     ' back to the first entry.
@@ -114,7 +114,7 @@ Friend NotInheritable Class PlugChangeTypeImageCtl
     ''' The list must be filled before the selection is set; index 0, the 24-bit format, is the
     ''' default. Skips when the Options setter already filled the list, so its selection is kept.
     ''' </summary>
-    Private Sub PlugChangeTypeCtl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PlugChangeTypeImageCtl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If mLstPixFormat.Count > 0 Then Exit Sub
         mLstPixFormat.Add(New ClsTypePixel("24 bits par pixel (R 8,G 8,B 8)", Drawing.Imaging.PixelFormat.Format24bppRgb))
         mLstPixFormat.Add(New ClsTypePixel("32 bits par pixel (R 8,G 8,B 8,A 8)", Drawing.Imaging.PixelFormat.Format32bppArgb))
